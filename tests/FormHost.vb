@@ -47,6 +47,17 @@ Module FormHost
         Return Directory.GetFiles(ceeFolder(), "*.cee")
     End Function
 
+    ''' <summary>Clicks Submit and gives the payload it saved, removing the file.</summary>
+    Function submitForm(ByVal form As feedbackpro04) As Xml.XmlDocument
+        Dim before As String() = ceeFiles()
+        form.btnSubmit.PerformClick()
+        Dim saved As String = ceeFiles().Except(before).Single()
+        Dim payloadXml As New Xml.XmlDocument
+        payloadXml.Load(saved)
+        File.Delete(saved)
+        Return payloadXml
+    End Function
+
     Sub setRegistryValue(ByVal hive As RegistryKey, ByVal keyName As String, ByVal valueName As String, ByVal value As String)
         Using key As RegistryKey = hive.CreateSubKey(keyName)
             key.SetValue(valueName, value)

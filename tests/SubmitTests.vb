@@ -56,17 +56,14 @@ Public Class SubmitTests
 
     <Fact>
     Public Sub YesIsTakenFirstWhenBothSidesHaveText()
-        Dim before As String() = ceeFiles()
         Dim form As feedbackpro04 = openForm("HPTCE", "1", "help", "os=linux", "ctx", "3")
         form.txtYesComment.Text = "good"
         form.txtNoComment.Text = "bad"
-        form.btnSubmit.PerformClick()
-        For Each saved As String In ceeFiles().Except(before)
-            File.Delete(saved)
-        Next
+        Dim payloadXml As Xml.XmlDocument = submitForm(form)
 
-        Assert.Equal("mainOption=1;subOption=", form.saveData.questionaireInfo)
-        Assert.Equal("good", form.saveData.comments)
+        Assert.Equal("1", payloadValue(payloadXml, "mainOption"))
+        Assert.Equal("", payloadValue(payloadXml, "subOption"))
+        Assert.Equal("good", payloadValue(payloadXml, "comments"))
     End Sub
 
 End Class
