@@ -233,6 +233,9 @@ Public Class feedbackpro04
         'Set the back color of the label elements according to the back color of its parent
         lblQuestion.BackColor = Color.Transparent
         lblHPPrivacyStatement.BackColor = Color.Transparent
+        ' Mono draws and hit-tests LinkLabel text in the right place only when it is aligned top
+        ' left, so there the link keeps to the left edge of its box.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then lblHPPrivacyStatement.TextAlign = ContentAlignment.TopLeft
 
         'Instance of the hp privacy popup
         privacyForm = New frmHpPrivacyStatement

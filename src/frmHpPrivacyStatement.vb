@@ -9,6 +9,8 @@ Public Class frmHpPrivacyStatement
     Private Sub frmHpPrivacyStatement_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Owner must be a feedbackpro04 set before Show, or this cast fails.
         Dim myOwner As feedbackpro04 = Me.Owner
+        ' As in the owner's Load: Mono misplaces LinkLabel text that is not aligned top left.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then lblOnlineLink.TextAlign = ContentAlignment.TopLeft
 
         If myOwner.localeId.ToLower.StartsWith("ar") Or myOwner.localeId.ToLower.StartsWith("he") Then
             Me.RightToLeft = Windows.Forms.RightToLeft.Yes

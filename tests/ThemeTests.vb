@@ -1,0 +1,31 @@
+''' <summary>Job 6: the dark theme.</summary>
+Public Class ThemeTests
+
+    Private Shared Function samePicture(ByVal expected As Bitmap, ByVal actual As Image) As Boolean
+        Return expected.GetPixel(5, 5) = DirectCast(actual, Bitmap).GetPixel(5, 5)
+    End Function
+
+    <Fact>
+    Public Sub DarkThemeShowsPictureButtonsThatFollowTheMouse()
+        Dim form As feedbackpro04 = openForm("HPTCE", "1", "help", "os=linux", "ctx", "3", "Dark")
+        Try
+            Assert.Equal(Color.FromArgb(73, 73, 74), form.BackColor)
+            Assert.False(form.btnSubmit.Visible)
+            Assert.False(form.btnCancel.Visible)
+            Assert.True(form.picBtnSubmit.Visible)
+            Assert.True(form.picBtnCancel.Visible)
+            Assert.NotNull(form.grpBox2.Region)
+            Assert.True(samePicture(Global.com.hp.cpc.asl.My.Resources.Resources.SubmitButton_greyed, form.picBtnSubmit.Image))
+
+            form.optionNo1.PerformClick()
+            Assert.True(samePicture(Global.com.hp.cpc.asl.My.Resources.Resources.SubmitButton, form.picBtnSubmit.Image))
+            raise(form.picBtnSubmit, "OnMouseEnter", EventArgs.Empty)
+            Assert.True(samePicture(Global.com.hp.cpc.asl.My.Resources.Resources.SubmitButton_selected, form.picBtnSubmit.Image))
+            raise(form.picBtnCancel, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+            Assert.True(samePicture(Global.com.hp.cpc.asl.My.Resources.Resources.CancelButton_pressed, form.picBtnCancel.Image))
+        Finally
+            form.Close()
+        End Try
+    End Sub
+
+End Class
