@@ -1,3 +1,5 @@
+Imports System.Globalization
+
 ''' <summary>Job 5: the texts follow the locale and the text files beside the program.</summary>
 Public Class LocalizeTests
     Implements IDisposable
@@ -28,6 +30,26 @@ Public Class LocalizeTests
             Assert.Equal(RightToLeft.No, form.RightToLeft)
         Finally
             form.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub WithoutALocaleTheUiLanguageIsTakenAndWithoutThatEnglish()
+        Dim uiCulture As CultureInfo = CultureInfo.CurrentUICulture
+        Try
+            CultureInfo.CurrentUICulture = New CultureInfo("fr-FR")
+            Dim form As feedbackpro04 = openForm("HPTCE", "2", "help", "os=linux", "ctx", "3")
+            Assert.Equal("Cela vous a-t-il aidé ?", form.lblQuestion.Text)
+            Assert.True(form.isMUINeeded)
+            form.Close()
+
+            CultureInfo.CurrentUICulture = CultureInfo.InvariantCulture
+            form = openForm("HPTCE", "2", "help", "os=linux", "ctx", "3")
+            Assert.Equal("en-US", form.localeId)
+            Assert.False(form.isMUINeeded)
+            form.Close()
+        Finally
+            CultureInfo.CurrentUICulture = uiCulture
         End Try
     End Sub
 
