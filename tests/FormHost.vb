@@ -27,6 +27,18 @@ Module FormHost
         Return form
     End Function
 
+    ''' <summary>A new empty folder under the temporary folder.</summary>
+    Function makeFolder() As String
+        Dim folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Directory.CreateDirectory(folder)
+        Return folder
+    End Function
+
+    ''' <summary>Whether a shown picture is the expected one of the blank, one-coloured placeholders.</summary>
+    Function samePicture(ByVal expected As Bitmap, ByVal actual As Image) As Boolean
+        Return expected.GetPixel(5, 5) = DirectCast(actual, Bitmap).GetPixel(5, 5)
+    End Function
+
     ''' <summary>Raises an event as the user's mouse or keyboard would, through its On method.</summary>
     Sub raise(ByVal target As Control, ByVal onMethod As String, ByVal e As EventArgs)
         target.GetType().GetMethod(onMethod, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, New Object() {e})

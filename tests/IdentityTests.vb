@@ -6,12 +6,6 @@ Public Class IdentityTests
     Private Const hpqwareKey As String = ".DEFAULT\Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders\HP\HPQware"
     Private Const hpsiKey As String = "Software\Velvito-Calmelix\HPActiveSupport\HPSI"
 
-    Private Shared Function makeFolder() As String
-        Dim folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-        Directory.CreateDirectory(folder)
-        Return folder
-    End Function
-
     <Theory>
     <InlineData("Hewlett-Packard PRESARIO", "Pavilion")>
     <InlineData("Hewlett-Packard", "Compaq Presario CQ61")>
@@ -22,8 +16,7 @@ Public Class IdentityTests
         Environment.SetEnvironmentVariable("DMI_ID_DIR", dmiFolder)
         Try
             Dim form As feedbackpro04 = openForm("HPTCE", "1", "help", "os=linux", "ctx", "3")
-            Dim redBanner As Bitmap = Global.com.hp.cpc.asl.My.Resources.Resources.banner_red
-            Assert.Equal(redBanner.GetPixel(5, 5), DirectCast(form.picLogo.Image, Bitmap).GetPixel(5, 5))
+            Assert.True(samePicture(Global.com.hp.cpc.asl.My.Resources.Resources.banner_red, form.picLogo.Image))
             Assert.Equal("", form.lblTitle.Text)
 
             form.optionyes1.PerformClick()

@@ -5,11 +5,10 @@ Public Class LocalizeTests
     Implements IDisposable
 
     Private ReadOnly programFolder As String = Environment.CurrentDirectory
-    Private ReadOnly textFolder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+    Private ReadOnly textFolder As String = makeFolder()
 
     Public Sub New()
         ' The program takes its text files from the folder it runs in.
-        Directory.CreateDirectory(textFolder)
         File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CFUIText.xml"), Path.Combine(textFolder, "CFUIText.xml"))
         File.WriteAllText(Path.Combine(textFolder, "CFUIText_help.xml"),
             "<CFUIText><loc_heading><fr-FR>Cela vous a-t-il aidé ?</fr-FR></loc_heading>" &

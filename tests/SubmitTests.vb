@@ -11,8 +11,7 @@ Public Class SubmitTests
 
     <Fact>
     Public Sub SubmitSavesTheAnswerUnderItsChecksumAndStartsTheUploadTool()
-        Dim toolFolder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-        Directory.CreateDirectory(toolFolder)
+        Dim toolFolder As String = makeFolder()
         Dim tool As String = Path.Combine(toolFolder, "upload.sh")
         File.WriteAllText(tool, "#!/bin/sh" & vbLf & "echo ""$@"" > """ & toolFolder & "/arguments""" & vbLf)
         Process.Start("chmod", "+x " & tool).WaitForExit()

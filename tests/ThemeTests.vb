@@ -1,10 +1,6 @@
 ''' <summary>Job 6: the dark theme.</summary>
 Public Class ThemeTests
 
-    Private Shared Function samePicture(ByVal expected As Bitmap, ByVal actual As Image) As Boolean
-        Return expected.GetPixel(5, 5) = DirectCast(actual, Bitmap).GetPixel(5, 5)
-    End Function
-
     <Fact>
     Public Sub DarkThemeShowsPictureButtonsThatFollowTheMouse()
         Dim form As feedbackpro04 = openForm("HPTCE", "1", "help", "os=linux", "ctx", "3", "Dark")
