@@ -96,7 +96,7 @@ Public Class feedbackpro04
                 debugMessage("Error getting model number" & ex.Message)
             End Try
 
-            saveData.dateCollected = Format(Now().ToUniversalTime, "MM/dd/yyyy HH:mm:ss UTC")
+            saveData.dateCollected = Now().ToUniversalTime.ToString("MM/dd/yyyy HH:mm:ss UTC", Globalization.CultureInfo.InvariantCulture)
 
             saveData.save(sdpAppDataPath & cfCeeFile)
 

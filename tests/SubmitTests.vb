@@ -17,11 +17,14 @@ Public Class SubmitTests
         Process.Start("chmod", "+x " & tool).WaitForExit()
         setRegistryValue(Registry.LocalMachine, sdpKey, "CeePath", tool)
         Dim before As String() = ceeFiles()
+        Dim culture As Globalization.CultureInfo = Thread.CurrentThread.CurrentCulture
         Try
             ' The pcTargetId keeps an escaped ";" as it came, so it does not split the pair.
             Dim form As feedbackpro04 = openForm("HPTCE", "1", "help%20center", "os=linux%3Bgnu;model=a%20b", "ctx", "3")
             form.optionNo2.PerformClick()
             form.txtNoComment.Text = "too short"
+            ' A culture whose date separator is not a slash leaves the date's form as it is.
+            Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
             form.btnSubmit.PerformClick()
             Assert.True(form.IsDisposed)
 
@@ -40,6 +43,7 @@ Public Class SubmitTests
             Assert.Equal("a b", payloadValue(payloadXml, "model"))
             Assert.Equal("hp", payloadValue(payloadXml, "Brand"))
             Assert.Equal("help center", payloadValue(payloadXml, "launchPoint"))
+            Assert.Matches("^\d\d/\d\d/\d{4} \d\d:\d\d:\d\d UTC$", payloadValue(payloadXml, "start"))
 
             Dim arguments As String = Path.Combine(toolFolder, "arguments")
             For wait As Integer = 1 To 50
@@ -48,6 +52,7 @@ Public Class SubmitTests
             Next
             Assert.Equal("CFASL", File.ReadAllText(arguments).Trim())
         Finally
+            Thread.CurrentThread.CurrentCulture = culture
             deleteRegistryKey(Registry.LocalMachine, sdpKey)
             Directory.Delete(toolFolder, True)
         End Try
