@@ -40,6 +40,7 @@ Public Class feedbackpro04
                     System.IO.Directory.CreateDirectory(sdpAppDataPath)
                 Catch ex As Exception
                     debugMessage(sdpAppDataPath & ": " & ex.Message)
+                    Me.Close()
                     Exit Sub
                 End Try
             End If
@@ -383,6 +384,7 @@ Public Class feedbackpro04
             lblTitle.Top = 0
             lblTitle.Left = 60
 
+            isNPC = (getModelNumberForCPC() = "")
             If isNPC = True Then
                 picLogo.Visible = False
                 Me.BackColor = Color.Black
@@ -744,9 +746,10 @@ Public Class feedbackpro04
                 Dim myStreamReader As System.IO.StreamReader
                 myStreamReader = New System.IO.StreamReader(RSFile)
                 Dim RSFileStr As String = myStreamReader.ReadToEnd()
+                myStreamReader.Close()
                 Dim RSFileStrLower As String = RSFileStr.ToLower()
                 Dim startOffset As Integer = RSFileStrLower.IndexOf(searchStr.ToLower())
-                If startOffset > 0 Then
+                If startOffset >= 0 Then
                     Dim endOffset As Integer = RSFileStr.IndexOf(vbCr, startOffset)
                     If endOffset > 0 Then
                         ' The match is case-insensitive, but the value keeps its original case.

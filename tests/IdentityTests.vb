@@ -44,7 +44,7 @@ Public Class IdentityTests
             form.optionyes1.PerformClick()
             Assert.Equal("AB12", payloadValue(submitForm(form), "modelNumber"))
 
-            ' A file without the model number; the program leaves the first one open.
+            ' A file without the model number.
             Dim noModelNumber As String = Path.Combine(folder, "NoModel.ini")
             File.WriteAllText(noModelNumber, "[Info]" & vbCrLf & "PCBRAND=hp" & vbCrLf)
             setRegistryValue(Registry.Users, hpqwareKey, "RStonePost", noModelNumber)

@@ -1,8 +1,16 @@
+Imports Microsoft.Win32
+
 ''' <summary>Job 6: the dark theme.</summary>
 Public Class ThemeTests
 
+    Private Const hpqwareKey As String = ".DEFAULT\Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders\HP\HPQware"
+
     <Fact>
     Public Sub DarkThemeShowsPictureButtonsThatFollowTheMouse()
+        ' A model number from RStonePost makes this PC one with the banner, not the NPC layout.
+        Dim folder As String = makeFolder()
+        File.WriteAllText(Path.Combine(folder, "RStone.ini"), "[Info]" & vbCrLf & "ModelNumber=AB12" & vbCrLf)
+        setRegistryValue(Registry.Users, hpqwareKey, "RStonePost", Path.Combine(folder, "RStone.ini"))
         Dim form As feedbackpro04 = openForm("HPTCE", "1", "help", "os=linux", "ctx", "3", "Dark")
         Try
             Assert.Equal(Color.FromArgb(73, 73, 74), form.BackColor)
@@ -21,6 +29,8 @@ Public Class ThemeTests
             Assert.True(samePicture(Global.com.hp.cpc.asl.My.Resources.Resources.CancelButton_pressed, form.picBtnCancel.Image))
         Finally
             form.Close()
+            deleteRegistryKey(Registry.Users, hpqwareKey)
+            Directory.Delete(folder, True)
         End Try
     End Sub
 
