@@ -14,6 +14,9 @@ Imports com.hp.cpc.asl
 ''' </summary>
 Module FormHost
 
+    ''' <summary>The HKEY_USERS key whose RStonePost value names the file with the model number.</summary>
+    Public Const hpqwareKey As String = ".DEFAULT\Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders\HP\HPQware"
+
     ''' <summary>
     ''' Hands the argument line to My.Application, as the program's Main does, and shows the form,
     ''' which runs its Load with those arguments.

@@ -3,7 +3,6 @@ Imports Microsoft.Win32
 ''' <summary>Job 8: the brand from WMI's computer system, the model number from RStonePost or HPSI.</summary>
 Public Class IdentityTests
 
-    Private Const hpqwareKey As String = ".DEFAULT\Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders\HP\HPQware"
     Private Const hpsiKey As String = "Software\Velvito-Calmelix\HPActiveSupport\HPSI"
 
     <Theory>

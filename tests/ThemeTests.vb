@@ -3,8 +3,6 @@ Imports Microsoft.Win32
 ''' <summary>Job 6: the dark theme.</summary>
 Public Class ThemeTests
 
-    Private Const hpqwareKey As String = ".DEFAULT\Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders\HP\HPQware"
-
     <Fact>
     Public Sub DarkThemeShowsPictureButtonsThatFollowTheMouse()
         ' A model number from RStonePost makes this PC one with the banner, not the NPC layout.
