@@ -28,7 +28,7 @@ Public Class frmHpPrivacyStatement
 
     End Sub
 
-    Private Sub LinkLabel1_LinkClicked_1(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblOnlineLink.LinkClicked
+    Private Sub lblOnlineLink_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblOnlineLink.LinkClicked
 
         Dim myOwner As feedbackpro04 = Me.Owner
         Dim langCountryLocal As String = myOwner.localeId
@@ -75,7 +75,7 @@ Public Class frmHpPrivacyStatement
 
     End Sub
 
-    Private Sub LinkLabel1_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblOnlineLink.LostFocus
+    Private Sub lblOnlineLink_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblOnlineLink.LostFocus
         Me.Hide()
     End Sub
 
