@@ -143,10 +143,10 @@ Public Class feedbackpro04
                 Exit Sub
             End If
 
-            Dim ceeemntPath As String = sdpRegKey.GetValue("CeePath", "", RegistryValueOptions.None)
+            Dim ceementPath As String = sdpRegKey.GetValue("CeePath", "", RegistryValueOptions.None)
             ' Environment variables in the registered path are expanded. An empty CeePath makes
             ' Process.Start throw, which is logged.
-            Dim startInfo = New ProcessStartInfo(Environment.ExpandEnvironmentVariables(ceeemntPath))
+            Dim startInfo = New ProcessStartInfo(Environment.ExpandEnvironmentVariables(ceementPath))
             startInfo.WindowStyle = ProcessWindowStyle.Hidden
             startInfo.Arguments = "CFASL"
             Process.Start(startInfo)
@@ -489,11 +489,11 @@ Public Class feedbackpro04
         Dim locXMLDoc As XmlDocument = New XmlDocument()
         ' Without a resolver, no external DTD or entity referenced by the file is fetched.
         locXMLDoc.XmlResolver = Nothing
-        Dim xfact As Boolean = False
+        Dim locXMLLoaded As Boolean = False
         If File.Exists(quesFile) Then
             Try
                 locXMLDoc.Load(quesFile)
-                xfact = True
+                locXMLLoaded = True
             Catch ex As Exception
                 'Do not do anything; we just supress the error and move on
                 debugMessage("error loading " & quesFile & ": " & ex.Message)
