@@ -317,8 +317,7 @@ Public Class feedbackpro04
 
     Private Function RoundBounds(ByVal x As Integer, ByVal y As Integer, ByVal rounding As Integer) As Rectangle
         ' A square of side 2 * rounding centred on (x, y), the bounding box for one corner arc.
-        Dim bounds As Rectangle = New Rectangle(x - rounding, y - rounding, 2 * rounding, 2 * rounding)
-        Return bounds
+        Return New Rectangle(x - rounding, y - rounding, 2 * rounding, 2 * rounding)
 
     End Function
 
