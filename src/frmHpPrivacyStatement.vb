@@ -1,7 +1,7 @@
 Public Class frmHpPrivacyStatement
     Private Sub frmHpPrivacyStatement_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        ' ChrW(27) is Escape. KeyPreview lets the form see it from child controls.
-        If e.KeyChar() = ChrW(27) Then
+        ' KeyPreview lets the form see Escape from child controls.
+        If e.KeyChar() = ChrW(Keys.Escape) Then
             Me.Hide()
         End If
     End Sub

@@ -1,4 +1,4 @@
-''' <summary>Job 7: the privacy statement popup.</summary>
+''' <summary>The privacy statement popup.</summary>
 Public Class PrivacyTests
 
     <Theory>
@@ -24,7 +24,7 @@ Public Class PrivacyTests
 
             Select Case way
                 Case "escape"
-                    raise(popup, "OnKeyPress", New KeyPressEventArgs(ChrW(27)))
+                    raise(popup, "OnKeyPress", New KeyPressEventArgs(ChrW(Keys.Escape)))
                 Case "close picture"
                     raise(popup.Controls("PictureBox1"), "OnClick", EventArgs.Empty)
                 Case Else
