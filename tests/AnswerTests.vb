@@ -1,4 +1,4 @@
-''' <summary>Job 2: the two sides clear each other, and Submit follows the answers.</summary>
+''' <summary>The two sides clear each other, and Submit follows the answers.</summary>
 Public Class AnswerTests
 
     <Fact>

@@ -1,4 +1,4 @@
-''' <summary>Job 4: each way of cancelling closes the window and writes nothing.</summary>
+''' <summary>Each way of cancelling closes the window and writes nothing.</summary>
 Public Class CancelTests
 
     <Theory>

@@ -1,6 +1,6 @@
 Imports Microsoft.Win32
 
-''' <summary>Job 9: the debug registry value turns on the log.</summary>
+''' <summary>The debug registry value turns on the log.</summary>
 Public Class DebugLogTests
 
     Private Const hpcfKey As String = "Software\Velvito-Calmelix\HPActiveSupport\HPCF"

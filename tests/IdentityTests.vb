@@ -1,6 +1,6 @@
 Imports Microsoft.Win32
 
-''' <summary>Job 8: the brand from WMI's computer system, the model number from RStonePost or HPSI.</summary>
+''' <summary>The brand from WMI's computer system, the model number from RStonePost or HPSI.</summary>
 Public Class IdentityTests
 
     Private Const hpsiKey As String = "Software\Velvito-Calmelix\HPActiveSupport\HPSI"

@@ -1,6 +1,6 @@
 Imports System.Globalization
 
-''' <summary>Job 5: the texts follow the locale and the text files beside the program.</summary>
+''' <summary>The texts follow the locale and the text files beside the program.</summary>
 Public Class LocalizeTests
     Implements IDisposable
 

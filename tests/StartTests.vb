@@ -1,7 +1,7 @@
 Imports System.Diagnostics
 
 ''' <summary>
-''' Job 1 through the built program, in its own process, since Load ends the process on a
+''' The start, through the built program in its own process, since Load ends the process on a
 ''' wrong argument line.
 ''' </summary>
 Public Class StartTests

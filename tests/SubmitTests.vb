@@ -4,7 +4,7 @@ Imports System.Threading
 Imports Microsoft.Win32
 Imports com.hp.btb.cee.util
 
-''' <summary>Job 3: Submit saves the payload under its CRC-32 and starts the upload tool.</summary>
+''' <summary>Submit saves the payload under its CRC-32 and starts the upload tool.</summary>
 Public Class SubmitTests
 
     Private Const sdpKey As String = "Software\VELVITO-CALMELIX\SDPApp"

@@ -1,6 +1,6 @@
 Imports Microsoft.Win32
 
-''' <summary>Job 6: the dark theme.</summary>
+''' <summary>The dark theme.</summary>
 Public Class ThemeTests
 
     <Fact>
